@@ -1,0 +1,6 @@
+Option Strict Off
+Option Explicit On
+
+Namespace AlphaLocal
+    
+End Namespace
