@@ -25,9 +25,11 @@ Namespace AlphaLocal
         
         Public Sub New()
             MyBase.New
-            ' Default endpoint only. To reach another server, assign Url after construction and
-            ' before the first call.
+            ' The appSettings key SqlXml3.AlphaLocal.Alpha gives the endpoint; without it the
+            ' default address stays. Url can still be assigned before the first call.
             Me.Url = "http://miralix.ws/SQLXML/Alpha"
+            Dim urlSetting As String = System.Configuration.ConfigurationSettings.AppSettings("SqlXml3.AlphaLocal.Alpha")
+            If (Not (urlSetting) Is Nothing) Then Me.Url = urlSetting
         End Sub
         
         ''' <summary>

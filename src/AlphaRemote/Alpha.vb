@@ -23,9 +23,11 @@ Namespace AlphaRemote
         
         Public Sub New()
             MyBase.New
-            ' Same default address as AlphaLocal.Alpha. Set Url to point this instance at a
-            ' different endpoint.
+            ' The appSettings key SqlXml3.AlphaRemote.Alpha gives the endpoint; without it the
+            ' default address stays. Url can still be assigned before the first call.
             Me.Url = "http://miralix.ws/SQLXML/Alpha"
+            Dim urlSetting As String = System.Configuration.ConfigurationSettings.AppSettings("SqlXml3.AlphaRemote.Alpha")
+            If (Not (urlSetting) Is Nothing) Then Me.Url = urlSetting
         End Sub
         
         ''' <summary>
