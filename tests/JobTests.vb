@@ -150,7 +150,10 @@ Public Class JobTests
     Public Sub EachCheckedBoxSendsItsOwnCodeAndUncheckedOnesMatchNothing()
         StartStandIn(LocalPort)
         For I As Integer = 1 To 6
-            For Each rowProd As DataRow In Rows(Retrieve(10, False, I))
+            ' products.txt holds ten products of each category, so a box's code must fill all ten rows.
+            Dim colRows As DataRowCollection = Rows(Retrieve(10, False, I))
+            Assert.Equal(10, colRows.Count)
+            For Each rowProd As DataRow In colRows
                 Assert.Equal(AllCats(I - 1), rowProd("Category"))
             Next
         Next
