@@ -247,7 +247,8 @@ Public Class frmAlphaDist
                 ' Any result element that is neither data nor an Int32 is reported here, and the
                 ' loop goes on with the rest.
                 txtErrors.Visible = True
-                If objError = Nothing Then
+                objError = objResult(X)
+                If objError Is Nothing Then
                     strMsg = "Error with no message occurred. The stored " & _
                     "procedures might not be accessible."
                 Else
@@ -264,9 +265,8 @@ Public Class frmAlphaDist
         Next X
 
         'Check for no return
-        If blnItems = False Then
-            ' Runs after the loop, so when no price was read it replaces any service error text
-            ' shown above.
+        If blnItems = False And objError Is Nothing Then
+            ' Runs after the loop when no price was read and the service sent no error text.
             txtErrors.Text = "Your selection did not return an object. " & ControlChars.CrLf & _
             "Please select at least one category"
             txtHelp.Visible = False

@@ -125,12 +125,17 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub SqlMessageRunsErrorBranchThenNoObjectMessage()
+    Public Sub SqlMessageShowsItsMessageAndSource()
         StartStandIn(LocalPort & " --data missing-products.txt")
         Dim arrResult() As Object = New AlphaLocal.Alpha().GetTop10("AMPL", "XXXX", "DVDP", "XXXX", "XXXX", "XXXX")
         Assert.IsType(Of AlphaLocal.SqlMessage)(arrResult(0))
         Assert.NotEqual(0, arrResult(1))
-        AssertNoObject(Retrieve(10, False, 1, 3))
+        Dim frm As frmAlphaDist = Retrieve(10, False, 1, 3)
+        Assert.Equal(0, Rows(frm).Count)
+        Assert.True(frm.txtErrors.Visible)
+        Assert.Equal(CType(arrResult(0), AlphaLocal.SqlMessage).Message & ControlChars.CrLf & "AlphaStub", frm.txtErrors.Text)
+        Assert.Equal("Err", frm.txtConsume.Text)
+        Assert.Equal("Err", frm.txtTotal.Text)
     End Sub
 
     <Fact>
