@@ -290,7 +290,7 @@ Partial Public Class frmAlphaDist
         Me.txtErrors.Location = New System.Drawing.Point(336, 24)
         Me.txtErrors.Multiline = True
         Me.txtErrors.Name = "txtErrors"
-        Me.txtErrors.ScrollBars = System.Windows.Forms.ScrollBars.Horizontal
+        Me.txtErrors.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
         Me.txtErrors.Size = New System.Drawing.Size(312, 128)
         Me.txtErrors.TabIndex = 10
         Me.txtErrors.Text = ""
