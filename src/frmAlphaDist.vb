@@ -170,11 +170,11 @@ Public Class frmAlphaDist
         strTotal &= "Consumer Electronic Products by Net Price"
         dgProds.CaptionText = strTotal
 
-        'Loop through elements of arrayReturn
+        'Loop through elements of objResult
         For X = 0 To UBound(objResult)
 
 
-            'Load Products dataTable from each element of arrayReturn
+            'Load Products dataTable from each element of objResult
             If (objResult(X).GetType().ToString() = "System.Xml.XmlElement") _
             Or (objResult(X).GetType().ToString() = "System.Data.DataSet") Then
                 'Set elapsed time flag for initial run
