@@ -1,10 +1,10 @@
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
-''' The jobs of frmAlphaDist and the proxies, run against the stand-in in stubs/ on the ports that
-''' App.config gives the two proxies (local 18731, remote 18732).
+''' What a user does with frmAlphaDist and the proxies, run against the stand-in in stubs/ on the
+''' ports that App.config gives the two proxies (local 18731, remote 18732).
 ''' </summary>
-Public Class JobTests
+Public Class AlphaDistTests
     Implements IDisposable
 
     Private Const LocalPort As Integer = 18731
