@@ -27,7 +27,7 @@ Namespace AlphaRemote
             ' default address stays. Url can still be assigned before the first call.
             Me.Url = "http://miralix.ws/SQLXML/Alpha"
             Dim urlSetting As String = System.Configuration.ConfigurationSettings.AppSettings("SqlXml3.AlphaRemote.Alpha")
-            If (Not (urlSetting) Is Nothing) Then Me.Url = urlSetting
+            If Not (urlSetting Is Nothing) Then Me.Url = urlSetting
         End Sub
         
         ''' <summary>
